@@ -954,7 +954,7 @@ Public Class Main
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs)
-        oldAddFolders.Show()
+        Add.Show()
     End Sub
 
     Public Sub Checkbutton_click(sender As Object, e As Object)
