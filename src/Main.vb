@@ -93,11 +93,12 @@ Public Class Main
             FirstStartUp = True
 
             ' Declining the terms sets DontSaveOnExit, so the close that follows writes no data
-            ' files.
+            ' files, and leaves before the build is stored, so the next start asks again.
             Dim UserDialogResult As System.Windows.Forms.DialogResult = TermsofUse.ShowDialog()
             If UserDialogResult = Windows.Forms.DialogResult.No Then
                 Data.DontSaveOnExit = True
                 Me.Close()
+                Exit Sub
             End If
 
         End If

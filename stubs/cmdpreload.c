@@ -1,0 +1,51 @@
+/*
+ * Stand-in for Windows running a batch file (.bat) through cmd.exe, for Mono on Linux.
+ * Loaded with LD_PRELOAD into the program. Mono starts a file only when it has the execute bit,
+ * so a *.bat is let through that check, and running it hands the batch file to the cmd
+ * stand-in beside this library (stubs/cmd), which carries out what SymMover writes in it.
+ * Nothing else is touched: every other path goes straight to the C library.
+ */
+#define _GNU_SOURCE
+#include <dlfcn.h>
+#include <fcntl.h>
+#include <libgen.h>
+#include <limits.h>
+#include <stdio.h>
+#include <string.h>
+#include <strings.h>
+#include <unistd.h>
+
+static int is_bat(const char *path)
+{
+    size_t n = path ? strlen(path) : 0;
+    return n > 4 && strcasecmp(path + n - 4, ".bat") == 0;
+}
+
+int access(const char *path, int mode)
+{
+    int (*real)(const char *, int) = (int (*)(const char *, int))dlsym(RTLD_NEXT, "access");
+    if (is_bat(path) && (mode & X_OK)) mode = (mode & ~X_OK) | R_OK;
+    return real(path, mode);
+}
+
+int faccessat(int dirfd, const char *path, int mode, int flags)
+{
+    int (*real)(int, const char *, int, int) = (int (*)(int, const char *, int, int))dlsym(RTLD_NEXT, "faccessat");
+    if (is_bat(path) && (mode & X_OK)) mode = (mode & ~X_OK) | R_OK;
+    return real(dirfd, path, mode, flags);
+}
+
+int execve(const char *path, char *const argv[], char *const envp[])
+{
+    int (*real)(const char *, char *const[], char *const[]) = (int (*)(const char *, char *const[], char *const[]))dlsym(RTLD_NEXT, "execve");
+    if (is_bat(path)) {
+        Dl_info self;
+        char lib[PATH_MAX], cmd[PATH_MAX];
+        dladdr((void *)execve, &self);
+        snprintf(lib, sizeof lib, "%s", self.dli_fname);
+        snprintf(cmd, sizeof cmd, "%s/cmd", dirname(lib));
+        char *const args[] = { "sh", cmd, (char *)path, NULL };
+        return real("/bin/sh", args, envp);
+    }
+    return real(path, argv, envp);
+}
