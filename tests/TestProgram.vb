@@ -1,0 +1,142 @@
+Imports System.Collections.Concurrent
+Imports System.IO
+Imports System.Threading
+
+''' <summary>
+''' Runs the tests' bodies on one thread that lives across them, since the program's default
+''' forms (Main, Add, Settings) belong to the thread that made them; starts the program afresh for
+''' a test and answers its dialogs as a user would.
+''' </summary>
+Friend Module TestProgram
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private UiThread As Thread
+    ''' <summary>What the user answers, in turn: "Yes", "No", "OK" for a message box, or the name of
+    ''' the button to click on any other dialog.</summary>
+    Public Answers As New ConcurrentQueue(Of String)
+    ''' <summary>The texts of the message boxes shown, in turn.</summary>
+    Public ReadOnly Shown As New List(Of String)
+    Private ReadOnly Answered As New HashSet(Of Form)
+    Private Answerer As Threading.Timer
+
+    Public Sub Run(Body As Action)
+        If UiThread Is Nothing Then
+            UiThread = New Thread(Sub()
+                                      For Each Item As Action In Work.GetConsumingEnumerable()
+                                          Item()
+                                      Next
+                                  End Sub)
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.IsBackground = True
+            UiThread.Start()
+        End If
+        Dim Failure As Exception = Nothing
+        Using Done As New ManualResetEventSlim
+            Work.Add(Sub()
+                         Try
+                             Body()
+                         Catch ex As Exception
+                             Failure = ex
+                         Finally
+                             Done.Set()
+                         End Try
+                     End Sub)
+            Done.Wait()
+        End Using
+        If Failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(Failure).Throw()
+    End Sub
+
+    Public ReadOnly Property Main As Global.SymMover.Main
+        Get
+            Return Global.SymMover.My.MyProject.Forms.Main
+        End Get
+    End Property
+
+    Public ReadOnly Property Forms As Global.SymMover.My.MyProject.MyForms
+        Get
+            Return Global.SymMover.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The program as it is before its start: no open forms, its modules as new, an empty data
+    ''' folder of its own and, unless Accepted is False, the terms accepted for this build.
+    ''' </summary>
+    Public Sub Start(Optional Accepted As Boolean = True)
+        For Each Instance As Reflection.PropertyInfo In Forms.GetType().GetProperties()
+            Instance.SetValue(Forms, Nothing)
+        Next
+        For Each Model As Type In {GetType(Data), GetType(PanelList), GetType(AddFolders), GetType(DirSize), GetType(SoftwareUpdate)}
+            Model.TypeInitializer.Invoke(Nothing, Nothing)
+        Next
+        Data.DataPath = NewFolder("data")
+        Constants.LoadText()
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\SymMover", False)
+        If Accepted Then
+            Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\SymMover\", "FirstStartUp", "0")
+            Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\SymMover\", "CurrentBuild", 1000)
+        End If
+        ' The program reads its version from the entry assembly, which here is the test host.
+        GetType(ApplicationServices.ApplicationBase).GetField("m_AssemblyInfo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+            .SetValue(Global.SymMover.My.MyProject.Application, New ApplicationServices.AssemblyInfo(GetType(Data).Assembly))
+        SyncLock Answered
+            Answers = New ConcurrentQueue(Of String)
+            Shown.Clear()
+            Answered.Clear()
+        End SyncLock
+        If Answerer Is Nothing Then Answerer = New Threading.Timer(AddressOf Answer, Nothing, 50, 50)
+    End Sub
+
+    ''' <summary>
+    ''' Answers each dialog once, as it shows, from a thread of its own: a click may show a dialog
+    ''' in turn, which the program's thread is then busy with.
+    ''' </summary>
+    Private Sub Answer(State As Object)
+        SyncLock Answered
+            AnswerOpenDialogs()
+        End SyncLock
+    End Sub
+
+    Private Sub AnswerOpenDialogs()
+        Answered.RemoveWhere(Function(Closed) Not Closed.Visible)
+        For Each Open As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If Not Open.Modal Or Not Open.Visible Or Answered.Contains(Open) Then Continue For
+            Answered.Add(Open)
+            If Open.GetType().Name = "MessageBoxForm" Then
+                Dim Answer As String = Nothing
+                If Not Answers.TryDequeue(Answer) Then Answer = "OK"
+                Dim Result As DialogResult = [Enum].Parse(GetType(DialogResult), Answer)
+                Shown.Add(CStr(Open.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Open)))
+                Open.BeginInvoke(Sub() Open.DialogResult = Result)
+            Else
+                Dim Name As String = Nothing
+                If Not Answers.TryDequeue(Name) Then Continue For
+                Dim Clicked As Button = Open.Controls.Find(Name, True)(0)
+                Open.BeginInvoke(New Action(AddressOf Clicked.PerformClick))
+            End If
+        Next
+    End Sub
+
+    ''' <summary>A new empty folder under the temp folder.</summary>
+    Public Function NewFolder(Name As String) As String
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "SymMoverTests", Guid.NewGuid().ToString("N"), Name)
+        Directory.CreateDirectory(Folder)
+        Return Folder
+    End Function
+
+    ''' <summary>A new folder holding one file of Bytes bytes.</summary>
+    Public Function FolderWithFile(Name As String, Optional Bytes As Integer = 10) As String
+        Dim Folder As String = NewFolder(Name)
+        File.WriteAllBytes(Path.Combine(Folder, "file.bin"), New Byte(Bytes - 1) {})
+        Return Folder
+    End Function
+
+    ''' <summary>Lets the program run until Done holds, for ten seconds at most.</summary>
+    Public Sub WaitFor(Done As Func(Of Boolean))
+        Dim Until As Date = Now.AddSeconds(10)
+        While Not Done() And Now < Until
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+        Assert.True(Done(), "The program did not get there in time.")
+    End Sub
+End Module
