@@ -10,8 +10,8 @@ Imports System.Threading
 Friend Module TestProgram
     Private ReadOnly Work As New BlockingCollection(Of Action)
     Private UiThread As Thread
-    ''' <summary>What the user answers, in turn: "Yes", "No", "OK" for a message box, or the name of
-    ''' the button to click on any other dialog.</summary>
+    ''' <summary>What the user answers, in turn: the name of a button to click, or the result that
+    ''' closes the dialog ("Yes", "No", "OK"); a message box with no answer left gets "OK".</summary>
     Public Answers As New ConcurrentQueue(Of String)
     ''' <summary>The texts of the message boxes shown, in turn.</summary>
     Public ReadOnly Shown As New List(Of String)
@@ -61,14 +61,14 @@ Friend Module TestProgram
     ''' The program as it is before its start: no open forms, its modules as new, an empty data
     ''' folder of its own and, unless Accepted is False, the terms accepted for this build.
     ''' </summary>
-    Public Sub Start(Optional Accepted As Boolean = True)
+    Public Sub Start(Optional Accepted As Boolean = True, Optional DataPath As String = Nothing)
         For Each Instance As Reflection.PropertyInfo In Forms.GetType().GetProperties()
             Instance.SetValue(Forms, Nothing)
         Next
         For Each Model As Type In {GetType(Data), GetType(PanelList), GetType(AddFolders), GetType(DirSize), GetType(SoftwareUpdate)}
             Model.TypeInitializer.Invoke(Nothing, Nothing)
         Next
-        Data.DataPath = NewFolder("data")
+        Data.DataPath = If(DataPath, NewFolder("data"))
         Constants.LoadText()
         Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\SymMover", False)
         If Accepted Then
@@ -100,18 +100,21 @@ Friend Module TestProgram
         Answered.RemoveWhere(Function(Closed) Not Closed.Visible)
         For Each Open As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If Not Open.Modal Or Not Open.Visible Or Answered.Contains(Open) Then Continue For
+            Dim IsMessage As Boolean = Open.GetType().Name = "MessageBoxForm"
+            Dim Answer As String = "OK"
+            If Not Answers.TryDequeue(Answer) Then
+                If Not IsMessage Then Continue For
+                Answer = "OK"
+            End If
             Answered.Add(Open)
-            If Open.GetType().Name = "MessageBoxForm" Then
-                Dim Answer As String = Nothing
-                If Not Answers.TryDequeue(Answer) Then Answer = "OK"
-                Dim Result As DialogResult = [Enum].Parse(GetType(DialogResult), Answer)
-                Shown.Add(CStr(Open.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Open)))
-                Open.BeginInvoke(Sub() Open.DialogResult = Result)
+            If IsMessage Then Shown.Add(CStr(Open.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Open)))
+            Dim Buttons As Control() = Open.Controls.Find(Answer, True)
+            If Buttons.Length > 0 Then
+                ' Clicked once this tick is over, so a message box the click shows gets answered too.
+                Open.BeginInvoke(New Action(AddressOf CType(Buttons(0), Button).PerformClick))
             Else
-                Dim Name As String = Nothing
-                If Not Answers.TryDequeue(Name) Then Continue For
-                Dim Clicked As Button = Open.Controls.Find(Name, True)(0)
-                Open.BeginInvoke(New Action(AddressOf Clicked.PerformClick))
+                Dim Result As DialogResult = [Enum].Parse(GetType(DialogResult), Answer)
+                Open.BeginInvoke(Sub() Open.DialogResult = Result)
             End If
         Next
     End Sub
@@ -129,6 +132,27 @@ Friend Module TestProgram
         File.WriteAllBytes(Path.Combine(Folder, "file.bin"), New Byte(Bytes - 1) {})
         Return Folder
     End Function
+
+    ''' <summary>A user's click on a control that has no PerformClick.</summary>
+    Public Sub Click(Target As Control)
+        Target.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>A user's click on an item of a drop-down menu.</summary>
+    Public Sub Choose(Item As ToolStripItem)
+        Item.Owner.GetType().GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Item.Owner, {New ToolStripItemClickedEventArgs(Item)})
+    End Sub
+
+    ''' <summary>The folder IDs a list shows, top to bottom.</summary>
+    Public Function Shows(List As Panel) As Integer()
+        Return List.Controls.Cast(Of Control).OrderBy(Function(Row) Row.Top).Select(Function(Row) CInt(Row.Name.Substring(11))).ToArray()
+    End Function
+
+    ''' <summary>Writes the data files the program loads at its start.</summary>
+    Public Sub SaveData(Settings As String(), ParamArray Folders As String())
+        File.WriteAllLines(Data.DataPath & "/settings.ini", Settings)
+        File.WriteAllLines(Data.DataPath & "/folders.ini", Folders)
+    End Sub
 
     ''' <summary>Lets the program run until Done holds, for ten seconds at most.</summary>
     Public Sub WaitFor(Done As Func(Of Boolean))
