@@ -66,6 +66,9 @@ Friend Module TestProgram
             Instance.SetValue(Forms, Nothing)
         Next
         For Each Model As Type In {GetType(Data), GetType(PanelList), GetType(AddFolders), GetType(DirSize), GetType(SoftwareUpdate)}
+            For Each Field As Reflection.FieldInfo In Model.GetFields(Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
+                If Not Field.IsLiteral And Not Field.IsInitOnly Then Field.SetValue(Nothing, Nothing)
+            Next
             Model.TypeInitializer.Invoke(Nothing, Nothing)
         Next
         Data.DataPath = If(DataPath, NewFolder("data"))
