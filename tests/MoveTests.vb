@@ -1,0 +1,97 @@
+Imports System.IO
+
+Public Class MoveTests
+    ''' <summary>Starts the program with one checked folder, waiting to be moved to Store.</summary>
+    Private Shared Sub StartWithFolder(Source As String, Store As String, MoveType As Integer, BackType As Integer)
+        TestProgram.Start()
+        TestProgram.SaveData({"<UpdateCheck>False", "<DestinationFolder>" & Store, "<DeafaultMoveType>" & MoveType, "<DeafaultBackType>" & BackType},
+                             "1;Games;" & Source & ";" & Store & ";Pending;True")
+        Main.Show()
+    End Sub
+
+    Private Shared Sub MoveAndWait(Button As Button, Worker As ComponentModel.BackgroundWorker)
+        TestProgram.Answers.Enqueue("Yes")
+        Button.PerformClick()
+        TestProgram.WaitFor(Function() Not Worker.IsBusy And Main.ToolStripProgressBar1.Visible = False)
+    End Sub
+
+    <Fact>
+    Public Sub NormalMoveLeavesAJunctionAndNormalMoveBackRestoresTheFolder()
+        TestProgram.Run(
+            Sub()
+                Dim Source As String = TestProgram.FolderWithFile("Games")
+                Dim Store As String = TestProgram.NewFolder("Store")
+                Dim Moved As String = Store & "/" & Source.Replace(":", "")
+                StartWithFolder(Source, Store, 1, 1)
+                MoveAndWait(Main.btnMove, Main.bgwMove)
+
+                Assert.Equal({"Moved to destination"}, PanelList.FolderStatus)
+                Assert.Equal("1 folders successfully moved", Main.lbStatus.Text)
+                Assert.True(File.Exists(Moved & "/file.bin"))
+                File.WriteAllText(Source & "/through the junction.txt", "")
+                Assert.True(File.Exists(Moved & "/through the junction.txt"))
+                Assert.Equal({1}, TestProgram.Shows(Main.PanelFolderListDestination))
+                Assert.Contains("Moving '" & Source & "'", File.ReadAllText(Data.DataPath & "/Log.txt"))
+
+                PanelList.FolderChecked(0) = True
+                MoveAndWait(Main.btnBack, Main.bgwBack)
+                Assert.Equal({"Pending"}, PanelList.FolderStatus)
+                Assert.False(Directory.Exists(Moved))
+                Assert.True(File.Exists(Source & "/file.bin"))
+                Assert.Equal(FileAttributes.Directory, File.GetAttributes(Source) And (FileAttributes.Directory Or FileAttributes.ReparsePoint))
+                Main.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub KeepInSourceLeavesTheRenamedCopyAndKeepInDestinationMovesBackByRenaming()
+        TestProgram.Run(
+            Sub()
+                Dim Source As String = TestProgram.FolderWithFile("Games")
+                Dim Store As String = TestProgram.NewFolder("Store")
+                Dim Moved As String = Store & "/" & Source.Replace(":", "")
+                StartWithFolder(Source, Store, 2, 2)
+                MoveAndWait(Main.btnMove, Main.bgwMove)
+
+                Assert.Equal({"Moved to destination"}, PanelList.FolderStatus)
+                Assert.True(File.Exists(Source & "_SymMover/file.bin"))
+                Assert.True(File.Exists(Moved & "/file.bin"))
+                Assert.True(PanelList.FolderExsistsBothPlaces(0))
+
+                PanelList.FolderChecked(0) = True
+                MoveAndWait(Main.btnBack, Main.bgwBack)
+                Assert.Equal({"Pending"}, PanelList.FolderStatus)
+                Assert.False(Directory.Exists(Source & "_SymMover"))
+                Assert.True(File.Exists(Source & "/file.bin"))
+                Assert.True(File.Exists(Moved & "/file.bin"))
+                Main.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AMoveIsRefusedWithItsReasonsAndNoWorkerStarts()
+        TestProgram.Run(
+            Sub()
+                Dim Source As String = TestProgram.FolderWithFile("Games")
+                StartWithFolder(Source, TestProgram.NewFolder("Store"), 1, 1)
+                Directory.Delete(Source, True)
+                Main.btnMove.PerformClick()
+                Assert.False(Main.bgwMove.IsBusy)
+                Assert.Contains("- The directory '" & Source & "' does not exsist.", TestProgram.Shown.Last())
+
+                PanelList.FolderChecked(0) = False
+                Main.btnMove.PerformClick()
+                Assert.False(Main.bgwMove.IsBusy)
+                Assert.Contains("- You have not selected any folders.", TestProgram.Shown.Last())
+
+                ' A folder not moved can't be moved back: it is unchecked and nothing is left.
+                PanelList.FolderChecked(0) = True
+                Main.btnBack.PerformClick()
+                Assert.False(Main.bgwBack.IsBusy)
+                Assert.Contains("- You have not selected any folders.", TestProgram.Shown.Last())
+                Assert.Equal({False}, PanelList.FolderChecked)
+                Assert.Equal({"Pending"}, PanelList.FolderStatus)
+                Main.Close()
+            End Sub)
+    End Sub
+End Class
