@@ -258,8 +258,8 @@ Public Class Settings
                         If PanelList.FolderDestinationPath(i).StartsWith(dest) Then
                             ' A folder still in use sits at destination path, "\" and the source
                             ' path without its colon, e.g. "D:\SymMover" and "C:\Games\Foo" give
-                            ' "D:\SymMover\C\Games\Foo".
-                            ignoredSubFolders.Add(PanelList.FolderDestinationPath(i).ToString & "\" & PanelList.FolderSourcePath(i).ToString.Replace(":", ""))
+                            ' "D:\SymMover\C\Games\Foo", written the way getAllFolders writes paths.
+                            ignoredSubFolders.Add(IO.Path.GetFullPath((PanelList.FolderDestinationPath(i).ToString & "\" & PanelList.FolderSourcePath(i).ToString.Replace(":", "")).Replace("\", IO.Path.DirectorySeparatorChar)))
                         End If
                     End If
 
