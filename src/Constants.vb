@@ -27,9 +27,8 @@ Module Constants
         Texts(30, 0) = "There is no destination folder yet. Add one in Settings before you add folders."
         Texts(31, 0) = "No destination folder"
         Texts(32, 0) = "You have to accept the Terms of Use to use SymMover. The program will now close."
-        Texts(80, 0) = "A normal move deletes the folder where it was and leaves a junction in its place. " &
-                       "Keep in source (or destination) renames the old folder to NAME_SymMover instead, so it is not lost. " &
-                       "Choose each time shows a menu to pick from."
+        Texts(80, 0) = "A normal move deletes the old folder and leaves a junction in its place. " &
+                       "Keep in source (or destination) renames the old folder to NAME_SymMover instead. Choose each time asks with a menu."
     End Sub
 
     Public Function GetText(Number As Integer, Language As Integer) As String
