@@ -7,11 +7,7 @@ Public Class ChangeDestination
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         ' The same checked folders, not moved yet, that Main.btnChangeDestination_Click counts.
         For i As Integer = 0 To PanelList.FolderID.Count - 1
-            If PanelList.FolderChecked(i) = True And (PanelList.FolderStatus(i) = "Pending" Or
-                                                       PanelList.FolderStatus(i) = "Failed to move!" Or
-                                                       PanelList.FolderStatus(i) = "Source does not exsist!" Or
-                                                       PanelList.FolderStatus(i) = "Destination does not exsist!" Or
-                                                       PanelList.FolderStatus(i) = "Destination same as Source!") Then
+            If PanelList.FolderChecked(i) = True And PanelList.InSource(PanelList.FolderStatus(i)) Then
                 PanelList.FolderDestinationPath(i) = CStr(lbDestinations.SelectedItem)
                 PanelList.FolderStatus(i) = PanelList.CheckFolderExsistance(PanelList.FolderSourcePath(i), PanelList.FolderDestinationPath(i))
             End If

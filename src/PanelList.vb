@@ -65,7 +65,8 @@ Module PanelList
         RefreshList()
     End Sub
 
-    Private Function InSource(Status As String) As Boolean
+    ''' <summary>The statuses of a folder not moved yet, as Main's buttons count them.</summary>
+    Public Function InSource(Status As String) As Boolean
         Return Status = "Pending" Or Status = "Failed to move!" Or Status = "Source does not exsist!" Or
                Status = "Destination does not exsist!" Or Status = "Destination same as Source!"
     End Function
