@@ -2,6 +2,9 @@ Imports System.Collections.Concurrent
 Imports System.IO
 Imports System.Threading
 
+' The tests share the program's modules and its one thread, so they run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs the tests' bodies on one thread that lives across them, since the program's default
 ''' forms (Main, Add, Settings) belong to the thread that made them; starts the program afresh for
@@ -9,26 +12,40 @@ Imports System.Threading
 ''' </summary>
 Friend Module TestProgram
     Private ReadOnly Work As New BlockingCollection(Of Action)
-    Private UiThread As Thread
+    Private ReadOnly UiThread As Thread = StartUiThread()
     ''' <summary>What the user answers, in turn: the name of a button to click, or the result that
     ''' closes the dialog ("Yes", "No", "OK"); a message box with no answer left gets "OK".</summary>
     Public Answers As New ConcurrentQueue(Of String)
     ''' <summary>The texts of the message boxes shown, in turn.</summary>
     Public ReadOnly Shown As New List(Of String)
     Private ReadOnly Answered As New HashSet(Of Form)
+    ''' <summary>The port of this machine the program's http_proxy names, set before the program
+    ''' makes its first web request: the update server stand-in listens there when a test starts it.</summary>
+    Public ReadOnly UpdateServerPort As Integer = ProxyPort()
     Private Answerer As Threading.Timer
 
-    Public Sub Run(Body As Action)
-        If UiThread Is Nothing Then
-            UiThread = New Thread(Sub()
+    Private Function ProxyPort() As Integer
+        Dim Free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Free.Start()
+        Dim Chosen As Integer = CType(Free.LocalEndpoint, Net.IPEndPoint).Port
+        Free.Stop()
+        Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:" & Chosen)
+        Return Chosen
+    End Function
+
+    Private Function StartUiThread() As Thread
+        Dim Started As New Thread(Sub()
                                       For Each Item As Action In Work.GetConsumingEnumerable()
                                           Item()
                                       Next
                                   End Sub)
-            UiThread.SetApartmentState(ApartmentState.STA)
-            UiThread.IsBackground = True
-            UiThread.Start()
-        End If
+        Started.SetApartmentState(ApartmentState.STA)
+        Started.IsBackground = True
+        Started.Start()
+        Return Started
+    End Function
+
+    Public Sub Run(Body As Action)
         Dim Failure As Exception = Nothing
         Using Done As New ManualResetEventSlim
             Work.Add(Sub()

@@ -3,20 +3,9 @@ Imports System.Net
 
 ''' <summary>
 ''' The update check against the update server stand-in (stubs/updateserver.py), which the program
-''' reaches as its http_proxy, on a port of this machine chosen once for the whole run.
+''' reaches as its http_proxy (TestProgram.UpdateServerPort).
 ''' </summary>
 Public Class UpdateTests
-    Private Shared ReadOnly Port As Integer = ProxyPort()
-
-    Private Shared Function ProxyPort() As Integer
-        Dim Free As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        Free.Start()
-        Dim Chosen As Integer = CType(Free.LocalEndpoint, IPEndPoint).Port
-        Free.Stop()
-        Environment.SetEnvironmentVariable("http_proxy", "http://127.0.0.1:" & Chosen)
-        Return Chosen
-    End Function
-
     ''' <summary>Starts the stand-in serving the newest build Build and its zip.</summary>
     Private Shared Function Serve(Build As Integer) As Process
         Dim Folder As String = TestProgram.NewFolder("symmover")
@@ -30,7 +19,7 @@ Public Class UpdateTests
         While Not Directory.Exists(Path.Combine(Stubs, "stubs"))
             Stubs = Path.GetDirectoryName(Stubs.TrimEnd("/"c))
         End While
-        Dim Server As Process = Process.Start(New ProcessStartInfo("python3", """" & Path.Combine(Stubs, "stubs", "updateserver.py") & """ """ & Path.GetDirectoryName(Folder) & """ " & Port) With {
+        Dim Server As Process = Process.Start(New ProcessStartInfo("python3", """" & Path.Combine(Stubs, "stubs", "updateserver.py") & """ """ & Path.GetDirectoryName(Folder) & """ " & TestProgram.UpdateServerPort) With {
             .UseShellExecute = False, .RedirectStandardOutput = True})
         Server.StandardOutput.ReadLine()
         Return Server
