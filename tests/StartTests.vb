@@ -8,9 +8,10 @@ Public Class StartTests
                 TestProgram.Start()
                 Dim Destination As String = TestProgram.NewFolder("Store")
                 Dim Waiting As String = TestProgram.FolderWithFile("Games")
-                File.WriteAllLines(Data.DataPath & "/settings.ini", {"<UpdateCheck>False", "<DestinationFolder>" & Destination})
-                File.WriteAllLines(Data.DataPath & "/folders.ini", {"4;Music;" & Waiting & ";" & Destination & ";Moved to destination;True",
-                                                                   "3;Games;" & Waiting & ";" & Destination & ";Pending;False"})
+                ' The status line follows the last folder in the list that is moved or waiting.
+                TestProgram.SaveData({"<UpdateCheck>False", "<DestinationFolder>" & Destination},
+                                     "4;Music;" & Waiting & ";" & Destination & ";Moved to destination;True",
+                                     "3;Games;" & Waiting & ";" & Destination & ";Pending;False")
                 Main.Show()
 
                 Assert.Equal(Constants.GetText(1, 0), Main.lbStatus.Text)
