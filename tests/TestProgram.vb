@@ -121,19 +121,19 @@ Friend Module TestProgram
         For Each Open As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If Not Open.Modal Or Not Open.Visible Or Answered.Contains(Open) Then Continue For
             Dim IsMessage As Boolean = Open.GetType().Name = "MessageBoxForm"
-            Dim Answer As String = "OK"
-            If Not Answers.TryDequeue(Answer) Then
+            Dim Reply As String = Nothing
+            If Not Answers.TryDequeue(Reply) Then
                 If Not IsMessage Then Continue For
-                Answer = "OK"
+                Reply = "OK"
             End If
             Answered.Add(Open)
             If IsMessage Then Shown.Add(CStr(Open.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Open)))
-            Dim Buttons As Control() = Open.Controls.Find(Answer, True)
+            ' Done on the dialog's own thread, which is busy showing it.
+            Dim Buttons As Control() = Open.Controls.Find(Reply, True)
             If Buttons.Length > 0 Then
-                ' Clicked once this tick is over, so a message box the click shows gets answered too.
                 Open.BeginInvoke(New Action(AddressOf CType(Buttons(0), Button).PerformClick))
             Else
-                Dim Result As DialogResult = [Enum].Parse(GetType(DialogResult), Answer)
+                Dim Result As DialogResult = [Enum].Parse(GetType(DialogResult), Reply)
                 Open.BeginInvoke(Sub() Open.DialogResult = Result)
             End If
         Next
