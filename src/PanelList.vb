@@ -21,8 +21,13 @@ Module PanelList
     Public Function CheckFolderExsistance(Source As String, Destination As String) As String
         If Not My.Computer.FileSystem.DirectoryExists(Source) Then Return "Source does not exsist!"
         If Not My.Computer.FileSystem.DirectoryExists(Destination) Then Return "Destination does not exsist!"
-        If (Destination.TrimEnd("\") & "\").StartsWith(Source.TrimEnd("\") & "\", StringComparison.OrdinalIgnoreCase) Then Return "Destination same as Source!"
+        If InFolder(Destination).StartsWith(InFolder(Source), StringComparison.OrdinalIgnoreCase) Then Return "Destination same as Source!"
         Return "Pending"
+    End Function
+
+    ''' <summary>A folder's path ending in a separator, written with the system's separators.</summary>
+    Private Function InFolder(Folder As String) As String
+        Return Folder.Replace("\", IO.Path.DirectorySeparatorChar).TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
     End Function
 
     ''' <summary>

@@ -138,7 +138,7 @@ Public Class FolderListTests
         Assert.Equal("Destination does not exsist!", PanelList.CheckFolderExsistance(Source, Store & "gone"))
         Assert.Equal("Destination same as Source!", PanelList.CheckFolderExsistance(Source, Source))
         Directory.CreateDirectory(Source & "/SymMover")
-        Assert.Equal("Destination same as Source!", PanelList.CheckFolderExsistance(Source, Source & "\SymMover"))
+        Assert.Equal("Destination same as Source!", PanelList.CheckFolderExsistance(Source, Source & "/SymMover"))
         Directory.CreateDirectory(Source & "Two")
         Assert.Equal("Pending", PanelList.CheckFolderExsistance(Source, Source & "Two"))
         Assert.Equal("Pending", PanelList.CheckFolderExsistance(Source, Store))
