@@ -47,18 +47,18 @@ Friend Module TestProgram
 
     Public Sub Run(Body As Action)
         Dim Failure As Exception = Nothing
-        Using Done As New ManualResetEventSlim
-            Work.Add(Sub()
-                         Try
-                             Body()
-                         Catch ex As Exception
-                             Failure = ex
-                         Finally
-                             Done.Set()
-                         End Try
-                     End Sub)
-            Done.Wait()
-        End Using
+        Dim Done As New ManualResetEventSlim
+        Work.Add(Sub()
+                     Try
+                         Body()
+                     Catch ex As Exception
+                         Failure = ex
+                     Finally
+                         Done.Set()
+                     End Try
+                 End Sub)
+        ' A dialog nobody answers would keep the program's thread forever.
+        If Not Done.Wait(TimeSpan.FromMinutes(1)) Then Throw New TimeoutException("The program is still busy, a dialog may wait for an answer.")
         If Failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(Failure).Throw()
     End Sub
 
