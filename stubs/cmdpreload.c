@@ -3,6 +3,9 @@
  * Loaded with LD_PRELOAD into the program. Mono starts a file only when it has the execute bit,
  * so a *.bat is let through that check, and running it hands the batch file to the cmd
  * stand-in beside this library (stubs/cmd), which carries out what SymMover writes in it.
+ * It also stands in for Windows' path handling where Mono's image library (libgdiplus) lacks it:
+ * libgdiplus opens image files with fopen, which MONO_IOMAP does not reach, so a path given to
+ * fopen or fopen64 that holds "\" is opened with "/" in its place.
  * Nothing else is touched: every other path goes straight to the C library.
  */
 #define _GNU_SOURCE
@@ -48,4 +51,26 @@ int execve(const char *path, char *const argv[], char *const envp[])
         return real("/bin/sh", args, envp);
     }
     return real(path, argv, envp);
+}
+
+static FILE *open_slashed(const char *name, const char *path, const char *mode)
+{
+    FILE *(*real)(const char *, const char *) = (FILE *(*)(const char *, const char *))dlsym(RTLD_NEXT, name);
+    char slashed[PATH_MAX];
+    if (path && strchr(path, '\\') && strlen(path) < sizeof slashed) {
+        for (size_t i = 0; (slashed[i] = path[i] == '\\' ? '/' : path[i]) != '\0'; i++)
+            ;
+        path = slashed;
+    }
+    return real(path, mode);
+}
+
+FILE *fopen(const char *path, const char *mode)
+{
+    return open_slashed("fopen", path, mode);
+}
+
+FILE *fopen64(const char *path, const char *mode)
+{
+    return open_slashed("fopen64", path, mode);
 }

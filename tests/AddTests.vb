@@ -51,13 +51,22 @@ Public Class AddTests
             End Sub)
     End Sub
 
+    ''' <summary>An image as the bytes of a png file, to compare icons by what they show.</summary>
+    Private Shared Function Png(Icon As Image) As Byte()
+        Using Stream As New MemoryStream
+            Icon.Save(Stream, Imaging.ImageFormat.Png)
+            Return Stream.ToArray()
+        End Using
+    End Function
+
     <Fact>
-    Public Sub AnInstalledProgramFoundBySearchIsAddedWithItsIcon()
+    Public Sub AnInstalledProgramFoundBySearchIsAddedWithItsIconAndKeepsItAtTheNextStart()
         TestProgram.Run(
             Sub()
                 Dim Location As String = TestProgram.FolderWithFile("Paint")
                 Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\" & Uninstall, "DisplayName", "Fabrikam Paint")
                 Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\" & Uninstall, "InstallLocation", Location)
+                Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\" & Uninstall, "DisplayIcon", Location & "/file.bin,0")
                 Try
                     ShowMainWithDestination()
                     Main.btnAdd.PerformClick()
@@ -71,7 +80,20 @@ Public Class AddTests
                     Assert.Equal({Location}, PanelList.FolderSourcePath)
                     Assert.Same(AddFolders.ListOfProgIcon(0), PanelList.FolderIcon(0))
                     Main.Close()
-                    Assert.Contains(AddFolders.ListOfProgIconNO(0) & ";" & Location, File.ReadAllLines(Data.DataPath & "/progs.ini"))
+                    Dim Number As Integer = AddFolders.ListOfProgIconNO(0)
+                    Dim Icon As Byte() = Png(AddFolders.ListOfProgIcon(0))
+                    Assert.NotEqual(Png(Global.SymMover.My.Resources.Folder_32x32), Icon)
+                    Assert.Contains(Number & ";" & Location, File.ReadAllLines(Data.DataPath & "/progs.ini"))
+
+                    ' The next start loads the program's icon and its folder's icon from the data folder.
+                    TestProgram.Start(DataPath:=Data.DataPath)
+                    Main.Show()
+                    Assert.Equal({Number}, AddFolders.ListOfProgIconNO)
+                    Assert.Equal(Number, Data.LastProgID)
+                    Assert.Equal(Icon, Png(AddFolders.ListOfProgIcon(0)))
+                    Assert.Equal(Icon, Png(PanelList.FolderIcon(0)))
+                    Main.Close()
+                    Assert.Contains(Number & ";" & Location, File.ReadAllLines(Data.DataPath & "/progs.ini"))
                 Finally
                     Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(Uninstall, False)
                 End Try
