@@ -69,6 +69,30 @@ Public Class MoveTests
     End Sub
 
     <Fact>
+    Public Sub AFailedMoveOffersTheLogFileWhichIsHandedToTheShellAndTheProgramGoesOn()
+        TestProgram.Run(
+            Sub()
+                Dim Source As String = TestProgram.FolderWithFile("Games")
+                Dim Store As String = TestProgram.NewFolder("Store")
+                ' A file where the copy's first folder would go makes the copy fail.
+                File.WriteAllText(Store & "/" & Source.Split({"/"c}, StringSplitOptions.RemoveEmptyEntries)(0), "")
+                StartWithFolder(Source, Store, 1, 1)
+                TestProgram.Answers.Enqueue("Yes")
+                TestProgram.Answers.Enqueue("Yes")
+                Main.btnMove.PerformClick()
+                DirSize.DrivesArray = Nothing
+                TestProgram.WaitFor(Function() Not Main.bgwMove.IsBusy And TestProgram.Answers.IsEmpty)
+
+                Assert.Equal({"Failed to move!"}, PanelList.FolderStatus)
+                Assert.Equal("1 folders failed to move. Do you want to see the log file?", TestProgram.Shown.Last())
+                ' Past the log file's hand-over, the drive summary is worked out anew.
+                Assert.NotNull(DirSize.DrivesArray)
+                Assert.True(File.Exists(Source & "/file.bin"))
+                Main.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AMoveIsRefusedWithItsReasonsAndNoWorkerStarts()
         TestProgram.Run(
             Sub()

@@ -26,6 +26,19 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub HelpHandsItsAddressToTheShellAndTheProgramGoesOn()
+        TestProgram.Run(
+            Sub()
+                TestProgram.Start()
+                TestProgram.SaveData({"<UpdateCheck>False"})
+                Main.Show()
+                Main.btnHelp.PerformClick()
+                Assert.True(Main.Visible)
+                Main.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TermsOfUseShowOnFirstStartAndAcceptingIsRemembered()
         TestProgram.Run(
             Sub()
