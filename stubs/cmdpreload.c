@@ -73,14 +73,15 @@ int stat(const char *path, struct stat *st)
 int execve(const char *path, char *const argv[], char *const envp[])
 {
     int (*real)(const char *, char *const[], char *const[]) = (int (*)(const char *, char *const[], char *const[]))dlsym(RTLD_NEXT, "execve");
-    const char *stand_in = is_bat(path) ? "cmd" : web_address(path) || is_document(path) ? "open" : NULL;
+    const char *web = web_address(path);
+    const char *stand_in = is_bat(path) ? "cmd" : web || is_document(path) ? "open" : NULL;
     if (stand_in) {
         Dl_info self;
         char lib[PATH_MAX], script[PATH_MAX];
         dladdr((void *)execve, &self);
         snprintf(lib, sizeof lib, "%s", self.dli_fname);
         snprintf(script, sizeof script, "%s/%s", dirname(lib), stand_in);
-        char *const args[] = { "sh", script, (char *)(web_address(path) ? web_address(path) : path), NULL };
+        char *const args[] = { "sh", script, (char *)(web ? web : path), NULL };
         return real("/bin/sh", args, envp);
     }
     return real(path, argv, envp);
