@@ -195,6 +195,11 @@ Public Class Main
     ''' reset to Pending for a retry, and checked folders in any other status are unchecked.
     ''' </summary>
     Public Function PreMoveCheck() As Boolean
+        ' The running worker walks NoToMove, so while one runs the list stays as it is.
+        If bgwBack.IsBusy = True Or bgwMove.IsBusy = True Then
+            MessageBox.Show("Cannot move the selected folder(s), because:" & vbCrLf & "- The program is moving folders right now.", "Cannot move", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
+        End If
         NoToMove.Clear()
         Dim cantmove As New List(Of String)
         For i As Integer = 0 To PanelList.FolderID.Count - 1
@@ -214,10 +219,6 @@ Public Class Main
         If NoToMove.Count = 0 Then
             cantmove.Add("You have not selected any folders.")
         Else
-
-            If bgwBack.IsBusy = True Or bgwMove.IsBusy = True Then
-                cantmove.Add("The program is moving folders right now.")
-            End If
 
             DirSize.CalculateFreeSpace()
 
@@ -292,6 +293,11 @@ Public Class Main
     ''' destination", and each folder's copy under the destination root must exist.
     ''' </summary>
     Public Function PreBackCheck() As Boolean
+        ' The running worker walks NoToMove, so while one runs the list stays as it is.
+        If bgwBack.IsBusy = True Or bgwMove.IsBusy = True Then
+            MessageBox.Show("Cannot move the selected folder(s), because:" & vbCrLf & "- The program is moving folders right now.", "Cannot move", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
+        End If
         NoToMove.Clear()
         Dim cantmove As New List(Of String)
         For i As Integer = 0 To PanelList.FolderID.Count - 1
@@ -311,10 +317,6 @@ Public Class Main
         If NoToMove.Count = 0 Then
             cantmove.Add("You have not selected any folders.")
         Else
-
-            If bgwBack.IsBusy = True Or bgwMove.IsBusy = True Then
-                cantmove.Add("The program is moving folders right now.")
-            End If
 
             DirSize.CalculateFreeSpace()
 

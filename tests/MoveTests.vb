@@ -93,6 +93,40 @@ Public Class MoveTests
     End Sub
 
     <Fact>
+    Public Sub MoveAndBackAreRefusedWhileABatchRunsAndTheBatchGoesOnWithAllItsFolders()
+        TestProgram.Run(
+            Sub()
+                Dim Store As String = TestProgram.NewFolder("Store")
+                Dim Games As String = TestProgram.FolderWithFile("Games")
+                Dim Music As String = TestProgram.FolderWithFile("Music")
+                ' Games is at the destination already and its kept name is taken, so the batch
+                ' fails it and asks whether to go on, which is held unanswered for a while.
+                Directory.CreateDirectory(Store & "/" & Games.Replace(":", ""))
+                Directory.CreateDirectory(Games & "_SymMover")
+                TestProgram.Start()
+                TestProgram.SaveData({"<UpdateCheck>False", "<DestinationFolder>" & Store, "<DeafaultMoveType>2"},
+                                     "1;Games;" & Games & ";" & Store & ";Pending;True", "2;Music;" & Music & ";" & Store & ";Pending;True")
+                Main.Show()
+                TestProgram.Answers.Enqueue("Yes")
+                TestProgram.Answers.Enqueue("None")
+                Main.btnMove.PerformClick()
+                TestProgram.WaitFor(Function() TestProgram.Shown.Count = 2)
+
+                ' Mono makes the question modal to every window, as Windows doesn't: the clicks go to
+                ' the buttons themselves.
+                TestProgram.Click(Main.btnMove)
+                TestProgram.Click(Main.btnBack)
+                Dim Refused As String = "Cannot move the selected folder(s), because:" & vbCrLf & "- The program is moving folders right now."
+                Assert.Equal({Refused, Refused}, TestProgram.Shown.Skip(2))
+                Dim Asking As Form = Application.OpenForms.Cast(Of Form).First(Function(Open) Open.GetType().Name = "MessageBoxForm")
+                Asking.BeginInvoke(Sub() Asking.DialogResult = DialogResult.Yes)
+                TestProgram.WaitFor(Function() Not Main.bgwMove.IsBusy And Main.ToolStripProgressBar1.Visible = False)
+                Assert.Equal({"Failed to move!", "Moved to destination"}, PanelList.FolderStatus)
+                Main.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AMoveIsRefusedWithItsReasonsAndNoWorkerStarts()
         TestProgram.Run(
             Sub()
