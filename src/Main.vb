@@ -479,18 +479,34 @@ Public Class Main
                         ' The junction is already gone, so the original name is free. In normal
                         ' mode the destination is then deleted. In keep mode it stays, and the
                         ' folder counts as existing in both places.
-                        My.Computer.FileSystem.RenameDirectory(TempName, My.Computer.FileSystem.GetName(SourcePath))
-                        If CurrentMoveNormal = -1 Then
-                            LogList.Add(My.Computer.Clock.LocalTime & "     Deleting destination...")
-                            SetAttributes(DestinationPath)
-                            My.Computer.FileSystem.DeleteDirectory(DestinationPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
+                        Try
+                            My.Computer.FileSystem.RenameDirectory(TempName, My.Computer.FileSystem.GetName(SourcePath))
+                            If CurrentMoveNormal = -1 Then
+                                LogList.Add(My.Computer.Clock.LocalTime & "     Deleting destination...")
+                                SetAttributes(DestinationPath)
+                                My.Computer.FileSystem.DeleteDirectory(DestinationPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
 
-                        End If
-                        PanelList.FolderStatus(i) = "Pending"
-                        PanelList.FolderChecked(i) = False
-                        MovedNumber += 1
-                        bgwBack.ReportProgress(0)
-                        Application.DoEvents()
+                            End If
+                            PanelList.FolderStatus(i) = "Pending"
+                            PanelList.FolderChecked(i) = False
+                            MovedNumber += 1
+                            bgwBack.ReportProgress(0)
+                            Application.DoEvents()
+                        Catch ex As Exception
+                            LogList.Add(My.Computer.Clock.LocalTime & "     " & StatusPrefix & "ERROR: Failed to move back: '" & ex.Message & "'.")
+                            FailedToMove = True
+                            FailedNumber += 1
+                            ' A failed rename leaves the source path empty, so the junction is made
+                            ' again, as after a failed copy back. Past the rename only the
+                            ' destination's delete failed, and the folder is back in its source.
+                            If My.Computer.FileSystem.DirectoryExists(TempName) Then
+                                CreateJunction(SourcePath, DestinationPath)
+                                PanelList.FolderStatus(i) = "Failed to move back!"
+                            Else
+                                PanelList.FolderStatus(i) = "Pending"
+                            End If
+                            bgwBack.ReportProgress(0)
+                        End Try
                     ElseIf MoveFolder(DestinationPath, SourcePath, Not (CurrentMoveNormal = 0), False) = True Then
                         PanelList.FolderStatus(i) = "Pending"
                         PanelList.FolderChecked(i) = False

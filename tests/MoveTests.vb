@@ -9,6 +9,11 @@ Public Class MoveTests
         Main.Show()
     End Sub
 
+    ''' <summary>Sets or clears a folder's immutable attribute, which even root's rename can't pass.</summary>
+    Private Shared Sub Chattr(Change As String, Folder As String)
+        Process.Start(New ProcessStartInfo("chattr", Change & " """ & Folder & """") With {.UseShellExecute = False}).WaitForExit()
+    End Sub
+
     Private Shared Sub MoveAndWait(Button As Button, Worker As ComponentModel.BackgroundWorker)
         TestProgram.Answers.Enqueue("Yes")
         Button.PerformClick()
@@ -57,6 +62,18 @@ Public Class MoveTests
                 Assert.True(File.Exists(Source & "_SymMover/file.bin"))
                 Assert.True(File.Exists(Moved & "/file.bin"))
                 Assert.True(PanelList.FolderExsistsBothPlaces(0))
+
+                ' A copy that can't be renamed back fails alone, and its junction is made again.
+                PanelList.FolderChecked(0) = True
+                Chattr("+i", Source & "_SymMover")
+                Try
+                    MoveAndWait(Main.btnBack, Main.bgwBack)
+                Finally
+                    Chattr("-i", Source & "_SymMover")
+                End Try
+                Assert.Equal({"Failed to move back!"}, PanelList.FolderStatus)
+                Assert.Equal("0 folders successfully moved. 1 folders failed.", Main.lbStatus.Text)
+                Assert.True(File.Exists(Source & "/file.bin"))
 
                 PanelList.FolderChecked(0) = True
                 MoveAndWait(Main.btnBack, Main.bgwBack)
