@@ -884,13 +884,15 @@ Public Class Main
         Dim MOVECommand As String
         ' In a batch file "%" starts variable expansion, so each one is doubled to stay literal.
         ' Example: "C:\50%" is written as "C:\50%%".
-        MOVECommand = "MKLINK /J """ & Replace(Source, "%", "%%") & """ """ & Replace(Destination, "%", "%%") & """"
+        ' chcp 65001 has cmd read the rest of the file as UTF-8, the encoding it is written in, so
+        ' no character of a path is lost.
+        MOVECommand = "chcp 65001 >nul" & vbCrLf & "MKLINK /J """ & Replace(Source, "%", "%%") & """ """ & Replace(Destination, "%", "%%") & """"
 
         ' The file name is fixed, so two calls must never run at once. Only the one active worker
         ' calls this.
         Dim tmpFileName As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\mkMovertempfile.bat"
         If My.Computer.FileSystem.FileExists(tmpFileName) Then My.Computer.FileSystem.DeleteFile(tmpFileName)
-        My.Computer.FileSystem.WriteAllText(tmpFileName, MOVECommand, False, System.Text.Encoding.ASCII)
+        My.Computer.FileSystem.WriteAllText(tmpFileName, MOVECommand, False, New System.Text.UTF8Encoding(False))
         Dim script As New Process()
         script.StartInfo.FileName = tmpFileName
         script.StartInfo.WorkingDirectory = My.Computer.FileSystem.SpecialDirectories.Temp

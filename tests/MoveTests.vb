@@ -24,7 +24,7 @@ Public Class MoveTests
     Public Sub NormalMoveLeavesAJunctionAndNormalMoveBackRestoresTheFolder()
         TestProgram.Run(
             Sub()
-                Dim Source As String = TestProgram.FolderWithFile("Games")
+                Dim Source As String = TestProgram.FolderWithFile("Jeux vidéo")
                 Dim Store As String = TestProgram.NewFolder("Store")
                 Dim Moved As String = Store & "/" & Source.Replace(":", "")
                 StartWithFolder(Source, Store, 1, 1)
