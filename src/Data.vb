@@ -141,11 +141,11 @@ Module Data
 
         If My.Computer.FileSystem.FileExists(DataPath & "\folders.ini") Then
             ' Each line must hold six semicolon fields: id;name;source;destination;status;checked.
-            ' Fewer fields throw here. Save writes the fields unescaped, so a semicolon in a name
-            ' or path shifts every later field.
+            ' Fewer fields throw here. Save writes "%" and ";" within a field as "%25" and "%3B",
+            ' which are read back here.
             For Each str As String In System.IO.File.ReadAllLines(DataPath & "\folders.ini")
                 strlist.Clear()
-                strlist.AddRange(str.Split(CChar(";")))
+                strlist.AddRange(str.Split(CChar(";")).Select(AddressOf Unescaped))
                 Dim FolderSizeL As Long = DirSize.SizeinLong(strlist(2))
                 ' Each line appends one entry to every PanelList list in the same order.
                 ' SaveToDataFiles reads them back by one shared index, so the lists must stay the
@@ -203,7 +203,7 @@ Module Data
         If My.Computer.FileSystem.FileExists(DataPath & "\progs.ini") Then
             For Each str As String In System.IO.File.ReadAllLines(DataPath & "\progs.ini")
                 strlist.Clear()
-                strlist.AddRange(str.Split(CChar(";")))
+                strlist.AddRange(str.Split(CChar(";")).Select(AddressOf Unescaped))
                 ' A program whose icon file is missing is left out of the lists. Save writes only
                 ' the lists, so that entry is gone from progs.ini after the next save.
                 If My.Computer.FileSystem.FileExists(DataPath & "\icons\icoProg" & strlist(0) & ".png") Then
@@ -225,14 +225,14 @@ Module Data
         For j As Integer = 0 To PanelList.FolderID.Count - 1
             ' Entries marked "del" are not written, so a removal only takes effect here.
             If PanelList.FolderStatus(j) <> "del" Then
-                strFolder = PanelList.FolderID(j) & ";" & PanelList.FolderName(j) & ";" & PanelList.FolderSourcePath(j) & ";" & PanelList.FolderDestinationPath(j) & ";" & PanelList.FolderStatus(j) & ";" & PanelList.FolderChecked(j)
+                strFolder = PanelList.FolderID(j) & ";" & Escaped(PanelList.FolderName(j)) & ";" & Escaped(PanelList.FolderSourcePath(j)) & ";" & Escaped(PanelList.FolderDestinationPath(j)) & ";" & PanelList.FolderStatus(j) & ";" & PanelList.FolderChecked(j)
                 My.Computer.FileSystem.WriteAllText(DataPath & "\folders.ini", strFolder & vbNewLine, True)
             End If
         Next
 
         If My.Computer.FileSystem.FileExists(DataPath & "\progs.ini") Then My.Computer.FileSystem.DeleteFile(DataPath & "\progs.ini")
         For j As Integer = 0 To AddFolders.ListOfProgIconNO.Count - 1
-            My.Computer.FileSystem.WriteAllText(DataPath & "\progs.ini", AddFolders.ListOfProgIconNO(j) & ";" & AddFolders.ListOfProgPaths(j) & vbNewLine, True)
+            My.Computer.FileSystem.WriteAllText(DataPath & "\progs.ini", AddFolders.ListOfProgIconNO(j) & ";" & Escaped(AddFolders.ListOfProgPaths(j)) & vbNewLine, True)
         Next
 
         If My.Computer.FileSystem.FileExists(DataPath & "\settings.ini") Then My.Computer.FileSystem.DeleteFile(DataPath & "\settings.ini")
@@ -259,5 +259,15 @@ Module Data
         Next
 
     End Sub
+
+    ''' <summary>A field of folders.ini or progs.ini with "%" and ";" written as "%25" and "%3B", so
+    ''' a semicolon in a name or path stays within its field.</summary>
+    Private Function Escaped(Field As String) As String
+        Return Field.Replace("%", "%25").Replace(";", "%3B")
+    End Function
+
+    Private Function Unescaped(Field As String) As String
+        Return Field.Replace("%3B", ";").Replace("%25", "%")
+    End Function
 
 End Module

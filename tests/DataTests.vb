@@ -14,7 +14,7 @@ Public Class DataTests
                 Data.SourceSort = 3
                 Data.DestinationSortAscending = False
                 PanelList.FolderID.AddRange({4, 7})
-                PanelList.FolderName.AddRange({"Games", "Gone"})
+                PanelList.FolderName.AddRange({"Games; 100%3B", "Gone"})
                 PanelList.FolderSourcePath.AddRange({Games, Games & "gone"})
                 PanelList.FolderDestinationPath.AddRange({Store, Store})
                 PanelList.FolderStatus.AddRange({"Moved to destination", "del"})
@@ -34,7 +34,7 @@ Public Class DataTests
                 Assert.Equal(3, Data.SourceSort)
                 Assert.False(Data.DestinationSortAscending)
                 Assert.Equal({4}, PanelList.FolderID)
-                Assert.Equal({"Games"}, PanelList.FolderName)
+                Assert.Equal({"Games; 100%3B"}, PanelList.FolderName)
                 Assert.Equal({Games}, PanelList.FolderSourcePath)
                 Assert.Equal({"Moved to destination"}, PanelList.FolderStatus)
                 Assert.Equal({True}, PanelList.FolderChecked)
