@@ -169,9 +169,8 @@ Module Data
                 Dim BothPlaces As Boolean = False
                 ' For these states the folder is expected back at the source, so the copy to look
                 ' for is the renamed sibling, e.g. C:\Data\Games becomes C:\Data\Games_SymMover.
-                ' Replace changes every match of the folder name in the path.
                 If FolderFreeSpace = "Moved to destination" Or FolderFreeSpace = "Moving back.." Or FolderFreeSpace = "Failed to move back!" Then
-                    FolderPath = strlist(2).Replace(My.Computer.FileSystem.GetName(strlist(2)), My.Computer.FileSystem.GetName(strlist(2)) & "_SymMover")
+                    FolderPath = strlist(2) & "_SymMover"
                 Else
                     ' In the other states the copy sits under the destination with the colon
                     ' removed, e.g. E:\SymMover plus C:\Data\Games gives E:\SymMover\C\Data\Games.

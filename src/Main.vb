@@ -454,7 +454,7 @@ Public Class Main
                     ' Keep-in-source moves rename the original to its name plus "_SymMover", and
                     ' this finds that copy again. Example: "C:\Games\Foo" gives
                     ' "C:\Games\Foo_SymMover".
-                    Dim TempName As String = SourcePath.Replace(My.Computer.FileSystem.GetName(SourcePath), My.Computer.FileSystem.GetName(SourcePath) & "_SymMover")
+                    Dim TempName As String = SourcePath & "_SymMover"
 
                     If My.Computer.FileSystem.DirectoryExists(TempName) = True Then
                         ' Equal totals from DirSize.SizeinLong are taken as an intact copy; file

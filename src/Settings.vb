@@ -237,7 +237,7 @@ Public Class Settings
         For Each sourcepath In PanelList.FolderSourcePath
             ' The leftover source folder is the source path with its folder name suffixed, e.g.
             ' "C:\Games\Foo" gives "C:\Games\Foo_SymMover".
-            Dim destString As String = sourcepath.Replace(My.Computer.FileSystem.GetName(sourcepath), My.Computer.FileSystem.GetName(sourcepath) & "_SymMover")
+            Dim destString As String = sourcepath & "_SymMover"
             If My.Computer.FileSystem.DirectoryExists(destString) Then
                 destTmpFolders.Add(destString)
             End If

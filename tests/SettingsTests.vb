@@ -73,7 +73,8 @@ Public Class SettingsTests
             Sub()
                 TestProgram.Start()
                 Dim Store As String = TestProgram.NewFolder("Store")
-                Dim Games As String = TestProgram.FolderWithFile("Games")
+                ' In a folder of the same name, the leftover is still the folder's own sibling.
+                Dim Games As String = Directory.CreateDirectory(TestProgram.NewFolder("Games") & "/Games").FullName
                 Dim Music As String = TestProgram.FolderWithFile("Music")
                 Directory.CreateDirectory(Games & "_SymMover")
                 Directory.CreateDirectory(Store & "/Unused/Deeper")
