@@ -177,8 +177,8 @@ Public Class Settings
                 If My.Computer.FileSystem.DirectoryExists(selectedFolder) Then
                     Main.SetAttributes(selectedFolder)
                     My.Computer.FileSystem.DeleteDirectory(selectedFolder, FileIO.DeleteDirectoryOption.DeleteAllContents)
-                    lbDestinations.Items.RemoveAt(selected)
                 End If
+                lbDestinations.Items.RemoveAt(selected)
 
             End If
 

@@ -45,8 +45,8 @@ Public Class SettingsTests
         TestProgram.Run(
             Sub()
                 TestProgram.Start()
-                Dim Stores As String() = {TestProgram.NewFolder("A"), TestProgram.NewFolder("B"), TestProgram.NewFolder("C")}
-                TestProgram.SaveData({"<DestinationFolder>" & Stores(0), "<DestinationFolder>" & Stores(1), "<DestinationFolder>" & Stores(2)},
+                Dim Stores As String() = {TestProgram.NewFolder("A"), TestProgram.NewFolder("B"), TestProgram.NewFolder("C"), TestProgram.NewFolder("D")}
+                TestProgram.SaveData({"<DestinationFolder>" & Stores(0), "<DestinationFolder>" & Stores(1), "<DestinationFolder>" & Stores(2), "<DestinationFolder>" & Stores(3)},
                                      "1;Games;" & TestProgram.FolderWithFile("Games") & ";" & Stores(1) & ";Pending;False")
                 Data.LoadFromDataFiles()
                 Dim Settings As Global.SymMover.Settings = TestProgram.Forms.Settings
@@ -56,8 +56,13 @@ Public Class SettingsTests
                 Settings.lbDestinations.SelectedIndex = 1
                 Settings.btnDestRemove.PerformClick()
                 Assert.Equal({"You cannot remove the deafault destination.", "You cannot remove destination folder that is currently in use."}, TestProgram.Shown)
-                Assert.Equal(3, Settings.lbDestinations.Items.Count)
+                Assert.Equal(4, Settings.lbDestinations.Items.Count)
 
+                TestProgram.Answers.Enqueue("Yes")
+                Settings.lbDestinations.SelectedIndex = 2
+                Settings.btnDestRemove.PerformClick()
+                ' One whose folder is gone already is taken out all the same.
+                Directory.Delete(Stores(3))
                 TestProgram.Answers.Enqueue("Yes")
                 Settings.lbDestinations.SelectedIndex = 2
                 Settings.btnDestRemove.PerformClick()
