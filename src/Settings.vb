@@ -269,11 +269,11 @@ Public Class Settings
 
                     Dim addME As Boolean = True
                     For Each subFolder In ignoredSubFolders
-                        If allFolders(i).StartsWith(subFolder) Then
+                        If (allFolders(i) & IO.Path.DirectorySeparatorChar).StartsWith(subFolder & IO.Path.DirectorySeparatorChar) Then
                             addME = False
                         End If
 
-                        If subFolder.StartsWith(allFolders(i)) Then
+                        If (subFolder & IO.Path.DirectorySeparatorChar).StartsWith(allFolders(i) & IO.Path.DirectorySeparatorChar) Then
                             addME = False
                         End If
                     Next
@@ -283,7 +283,7 @@ Public Class Settings
                         ' dropped once its parent is found and only the topmost obsolete folder is
                         ' listed.
                         For Each foundFolder In foundFolders
-                            If allFolders(i).StartsWith(foundFolder) Then
+                            If allFolders(i).StartsWith(foundFolder & IO.Path.DirectorySeparatorChar) Then
                                 addME = False
                             End If
                         Next
