@@ -6,7 +6,7 @@ Imports System.IO
 Module Data
     Public DataPath = System.Environment.GetFolderPath(System.Environment.SpecialFolder.ApplicationData) & "\SymMover"
     Public TempPath As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\SymMover"
-    Public ProgramFilesPath As String = My.Computer.FileSystem.CurrentDirectory
+    Public ProgramFilesPath As String = Application.StartupPath
     Public DestinationFolders As New List(Of String)
     Public DeafaultDestinationID As Integer = 0
     Public DisplayInGB As Boolean = False

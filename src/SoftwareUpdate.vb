@@ -84,8 +84,8 @@ Module SoftwareUpdate
     Public Sub InstallLatestVersion()
         If UpdateDownloaded Then
             Dim newProc As New Process
-            newProc.StartInfo.FileName = My.Computer.FileSystem.CurrentDirectory & "\SymMoverUpdate.exe"
-            newProc.StartInfo.WorkingDirectory = My.Computer.FileSystem.CurrentDirectory
+            newProc.StartInfo.FileName = ProgramFilesPath & "\SymMoverUpdate.exe"
+            newProc.StartInfo.WorkingDirectory = ProgramFilesPath
             newProc.StartInfo.Arguments = """" & Application.ExecutablePath & """"
             newProc.Start()
 
