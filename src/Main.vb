@@ -853,7 +853,7 @@ Public Class Main
                 MessageBox.Show("Failed to delete source folder '" & Source & "'." & vbCrLf & vbCrLf & "The folder will now be moved back.",
                                 "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 StopMoving = True
-                lbStatus.Text = StatusPrefix & "Failed to delete source folder '" & My.Computer.FileSystem.GetName(Source) & "'. Moving the folder back.."
+                Invoke(New Action(Sub() lbStatus.Text = StatusPrefix & "Failed to delete source folder '" & My.Computer.FileSystem.GetName(Source) & "'. Moving the folder back.."))
                 Application.DoEvents()
 
                 ' Rollback restores the source from the fresh copy and then removes the copy. If
@@ -909,7 +909,7 @@ Public Class Main
                                                         "The folder will now be moved back",
                                                         "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             StopMoving = True
-            lbStatus.Text = StatusPrefix & "Failed to create junction for folder '" & My.Computer.FileSystem.GetName(Source) & "'. Moving the folder back to source.."
+            Invoke(New Action(Sub() lbStatus.Text = StatusPrefix & "Failed to create junction for folder '" & My.Computer.FileSystem.GetName(Source) & "'. Moving the folder back to source.."))
             Application.DoEvents()
 
             Try
