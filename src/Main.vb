@@ -568,14 +568,14 @@ Public Class Main
 
         If FailedNumber > 0 Then
             lbStatus.Text = MovedNumber & " folders successfully moved. " & FailedNumber & " folders failed."
-            LogList.Add(My.Computer.Clock.LocalTime & "     " & MovedNumber & " folders successfully moved" & vbCrLf & FailedNumber & " folders failed.")
+            My.Computer.FileSystem.WriteAllText(Data.DataPath & "\Log.txt", My.Computer.Clock.LocalTime & "     " & MovedNumber & " folders successfully moved" & vbCrLf & FailedNumber & " folders failed." & vbCrLf, True)
             Dim result As DialogResult = MessageBox.Show(FailedNumber & " folders failed to move. Do you want to see the log file?", "See Log file?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If result = Windows.Forms.DialogResult.Yes Then Process.Start(Data.DataPath & "\Log.txt")
 
 
         Else
             lbStatus.Text = MovedNumber & " folders successfully moved"
-            LogList.Add(My.Computer.Clock.LocalTime & "     " & MovedNumber & " folders successfully moved")
+            My.Computer.FileSystem.WriteAllText(Data.DataPath & "\Log.txt", My.Computer.Clock.LocalTime & "     " & MovedNumber & " folders successfully moved" & vbCrLf, True)
 
         End If
         DirSize.CalculateFreeSpace()
@@ -718,12 +718,12 @@ Public Class Main
 
         If FailedNumber > 0 Then
             lbStatus.Text = MovedNumber & " folders successfully moved. " & FailedNumber & " folders failed."
-            LogList.Add(My.Computer.Clock.LocalTime & "     " & MovedNumber & " folders successfully moved" & vbCrLf & FailedNumber & " folders failed.")
+            My.Computer.FileSystem.WriteAllText(Data.DataPath & "\Log.txt", My.Computer.Clock.LocalTime & "     " & MovedNumber & " folders successfully moved" & vbCrLf & FailedNumber & " folders failed." & vbCrLf, True)
             Dim result As DialogResult = MessageBox.Show(FailedNumber & " folders failed to move. Do you want to see the log file?", "See Log file?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If result = Windows.Forms.DialogResult.Yes Then Process.Start(Data.DataPath & "\Log.txt")
         Else
             lbStatus.Text = MovedNumber & " folders successfully moved"
-            LogList.Add(My.Computer.Clock.LocalTime & "     " & MovedNumber & " folders successfully moved")
+            My.Computer.FileSystem.WriteAllText(Data.DataPath & "\Log.txt", My.Computer.Clock.LocalTime & "     " & MovedNumber & " folders successfully moved" & vbCrLf, True)
         End If
         DirSize.CalculateFreeSpace()
 
