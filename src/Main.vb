@@ -861,8 +861,8 @@ Public Class Main
                 Try
                     My.Computer.FileSystem.CopyDirectory(destination, Source, FileIO.UIOption.AllDialogs)
                     My.Computer.FileSystem.DeleteDirectory(destination, FileIO.DeleteDirectoryOption.DeleteAllContents)
-                Catch
-                    LogList.Add(My.Computer.Clock.LocalTime & "     ERROR: Failed to move destination back to source: " & ex.Message & ".")
+                Catch RollbackError As Exception
+                    LogList.Add(My.Computer.Clock.LocalTime & "     ERROR: Failed to move destination back to source: " & RollbackError.Message & ".")
                     MessageBox.Show("Failed to move destination back to source for '" & My.Computer.FileSystem.GetName(Source) & "'." & vbCrLf & vbCrLf &
                                     "You will have to move it back manually.",
                                 "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -901,6 +901,7 @@ Public Class Main
         ' The existence check below is valid only after mklink has finished. The exit code is not
         ' read; success is judged only by whether Source exists.
         script.WaitForExit()
+        script.Dispose()
 
         If My.Computer.FileSystem.DirectoryExists(Source) = False Then
             LogList.Add(My.Computer.Clock.LocalTime & "     ERROR: Failed to create junction for folder.")
