@@ -21,7 +21,7 @@ Module DirSize
 
         ByteSizeDec = New Decimal(LongSize)
 
-        ByteSizeString = Math.Round(ByteSizeDec, 0, MidpointRounding.AwayFromZero)
+        ByteSizeString = Math.Round(Math.Abs(ByteSizeDec), 0, MidpointRounding.AwayFromZero)
         ' Groups digits in threes, e.g. 12345 gives "12 345" and 1234567 gives "1 234 567".
         If ByteSizeString.Length > 3 Then
             If ByteSizeString.Length > 6 Then
@@ -32,6 +32,7 @@ Module DirSize
                 ByteSizeString = ByteSizeString.Substring(0, ByteSizeString.Length - 3) & " " & ByteSizeString.Substring(ByteSizeString.Length - 3, 3)
             End If
         End If
+        If LongSize < 0 Then ByteSizeString = "-" & ByteSizeString
         ByteSizeString = ByteSizeString & " MB"
         Return ByteSizeString
     End Function
@@ -164,7 +165,7 @@ Module DirSize
         Dim DriveFreeSpace As Integer = 0
         For I = 0 To DriveList.Count - 1
             For Each Drive In My.Computer.FileSystem.Drives
-                If Drive.Name = BilancDrivesArray(I, 0) Then
+                If Drive.Name.Equals(BilancDrivesArray(I, 0), StringComparison.OrdinalIgnoreCase) Then
                     ' Sizes are whole MB, the same unit FolderSize must use for the sum in [4] to
                     ' mean anything.
                     DriveTotalSpace = Drive.TotalSize / 1048576
