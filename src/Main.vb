@@ -877,7 +877,7 @@ Public Class Main
 
     ''' <summary>
     ''' Creates a junction at Source that points at Destination by running mklink through a batch
-    ''' file, then checks that Source exists. On failure it copies Destination back to Source,
+    ''' file, then checks that Source is a junction. On failure it copies Destination back to Source,
     ''' deletes Destination, sets StopMoving and returns False.
     ''' </summary>
     Public Function CreateJunction(Source As String, Destination As String) As Boolean
@@ -898,12 +898,13 @@ Public Class Main
         script.StartInfo.WorkingDirectory = My.Computer.FileSystem.SpecialDirectories.Temp
         script.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
         script.Start()
-        ' The existence check below is valid only after mklink has finished. The exit code is not
-        ' read; success is judged only by whether Source exists.
+        ' The check below is valid only after mklink has finished. The exit code is not read;
+        ' success is judged by whether Source is a junction. A folder already there, such as the
+        ' part left by a failed copy back, makes mklink fail and is no junction.
         script.WaitForExit()
         script.Dispose()
 
-        If My.Computer.FileSystem.DirectoryExists(Source) = False Then
+        If My.Computer.FileSystem.DirectoryExists(Source) = False OrElse (My.Computer.FileSystem.GetDirectoryInfo(Source).Attributes And IO.FileAttributes.ReparsePoint) = 0 Then
             LogList.Add(My.Computer.Clock.LocalTime & "     ERROR: Failed to create junction for folder.")
 
             Dim result As DialogResult = MessageBox.Show("Failed to create junction for folder '" & Source & "' to '" & Destination & "'." & vbCrLf & vbCrLf &

@@ -38,6 +38,16 @@ Public Class MoveTests
                 Assert.Equal({1}, TestProgram.Shows(Main.PanelFolderListDestination))
                 Assert.Contains("Moving '" & Source & "'", File.ReadAllText(Data.DataPath & "/Log.txt"))
 
+                ' A socket can't be copied, so the copy back stops partway. The partial folder it
+                ' leaves at the source takes no junction, and the user is told so.
+                Process.Start(New ProcessStartInfo("python3", "-c ""import socket; socket.socket(socket.AF_UNIX).bind('app.sock')""") With {.UseShellExecute = False, .WorkingDirectory = Moved}).WaitForExit()
+                PanelList.FolderChecked(0) = True
+                MoveAndWait(Main.btnBack, Main.bgwBack)
+                Assert.Equal({"Failed to move back!"}, PanelList.FolderStatus)
+                Assert.Contains(TestProgram.Shown, Function(Text) Text.StartsWith("Failed to create junction for folder '" & Source & "'"))
+                Assert.True(File.Exists(Moved & "/file.bin"))
+                File.Delete(Moved & "/app.sock")
+
                 PanelList.FolderChecked(0) = True
                 MoveAndWait(Main.btnBack, Main.bgwBack)
                 Assert.Equal({"Pending"}, PanelList.FolderStatus)
