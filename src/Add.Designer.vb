@@ -34,7 +34,7 @@ Partial Class Add
         Me.FolderTree = New System.Windows.Forms.TreeView()
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
         Me.Panel1 = New System.Windows.Forms.Panel()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.btnSettings = New System.Windows.Forms.Button()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.cbDestination = New System.Windows.Forms.ComboBox()
         Me.PanelLoading = New System.Windows.Forms.Panel()
@@ -168,7 +168,7 @@ Partial Class Add
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Panel1.BackColor = System.Drawing.SystemColors.Window
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel1.Controls.Add(Me.Button1)
+        Me.Panel1.Controls.Add(Me.btnSettings)
         Me.Panel1.Controls.Add(Me.Label2)
         Me.Panel1.Controls.Add(Me.cbDestination)
         Me.Panel1.Controls.Add(Me.TabControl1)
@@ -177,15 +177,15 @@ Partial Class Add
         Me.Panel1.Size = New System.Drawing.Size(464, 499)
         Me.Panel1.TabIndex = 16
         '
-        'Button1
+        'btnSettings
         '
-        Me.Button1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Button1.Image = My.Resources.Resources.Settings_16
-        Me.Button1.Location = New System.Drawing.Point(431, 459)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(24, 23)
-        Me.Button1.TabIndex = 14
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnSettings.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnSettings.Image = My.Resources.Resources.Settings_16
+        Me.btnSettings.Location = New System.Drawing.Point(431, 459)
+        Me.btnSettings.Name = "btnSettings"
+        Me.btnSettings.Size = New System.Drawing.Size(24, 23)
+        Me.btnSettings.TabIndex = 14
+        Me.btnSettings.UseVisualStyleBackColor = True
         '
         'Label2
         '
@@ -297,7 +297,7 @@ Partial Class Add
     Friend WithEvents PanelLoading As System.Windows.Forms.Panel
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents cbDestination As System.Windows.Forms.ComboBox
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents btnSettings As System.Windows.Forms.Button
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents tbSearch As System.Windows.Forms.TextBox
     Friend WithEvents ProgramsTreeSearch As System.Windows.Forms.TreeView

@@ -105,7 +105,7 @@ Public Class Add
         Close()
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub btnSettings_Click(sender As Object, e As EventArgs) Handles btnSettings.Click
         My.Forms.Settings.Show()
     End Sub
 

@@ -8,7 +8,7 @@ Imports System.IO
 ''' </summary>
 Public Class Main
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Constants.LoadText()
         Data.LoadFromDataFiles()
         AddFolders.GetPrograms()
@@ -1079,7 +1079,7 @@ Public Class Main
     ''' Handles Resize, so this runs on every size step and not only at the end of a drag. Created
     ''' skips the calls made while the form is being built.
     ''' </summary>
-    Private Sub Main_ResizeEnd(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub Main_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         If Me.Created = True Then
             ' Example: width 1200 gives BasicWidth 600, the middle buttons at x 571, each list 562
             ' wide, and the destination list at x 621.
@@ -1111,7 +1111,7 @@ Public Class Main
         End If
     End Sub
 
-    Private Sub lbSourceSelect_Click(sender As Object, e As EventArgs) Handles btnSourceSelect.Click
+    Private Sub btnSourceSelect_Click(sender As Object, e As EventArgs) Handles btnSourceSelect.Click
         ' CheckedAll turns True when any source-side folder is unchecked. In that case all of them
         ' are checked; otherwise all are unchecked.
         Dim CheckedAll As Boolean = False
@@ -1163,7 +1163,7 @@ Public Class Main
 
     End Sub
 
-    Private Sub lbDestinationSelect_Click(sender As Object, e As EventArgs) Handles btnDestinationSelect.Click
+    Private Sub btnDestinationSelect_Click(sender As Object, e As EventArgs) Handles btnDestinationSelect.Click
         Dim CheckedAll As Boolean = False
         For i As Integer = 0 To PanelList.FolderID.Count - 1
 
@@ -1291,7 +1291,7 @@ Public Class Main
 
         End If
 
-        ' Codes 0 to 5 are stored in Data.SourceSort and restored in Form1_Load, so both places
+        ' Codes 0 to 5 are stored in Data.SourceSort and restored in Main_Load, so both places
         ' must use the same mapping.
         If e.ClickedItem.Name = "ToolStripSourceSortAdded" Then
             ToolStripSourceSortAdded.Checked = True

@@ -199,7 +199,7 @@ Public Class Settings
         Next
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnUpdateCheck.Click
+    Private Sub btnUpdateCheck_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnUpdateCheck.Click
         ' The button text holds the state: after a check finds a newer build, the next click
         ' installs.
         If btnUpdateCheck.Text = "Install update" Then
