@@ -25,10 +25,10 @@ Module Data
     Public DestinationView As Integer = 0
 
     Public Sub LoadFromDataFiles()
-        Dim ScreenHeigth As Integer = 0
-        Dim ScreenWidth As Integer = 0
-        Dim ScreenX As Integer = 0
-        Dim ScreenY As Integer = 0
+        Dim WindowHeight As Integer = 0
+        Dim WindowWidth As Integer = 0
+        Dim WindowX As Integer = 0
+        Dim WindowY As Integer = 0
 
         If My.Computer.FileSystem.FileExists(DataPath & "\settings.ini") Then
             For Each line As String In System.IO.File.ReadAllLines(DataPath & "\settings.ini")
@@ -55,16 +55,16 @@ Module Data
                     LastProgID = CInt(line.Remove(0, 12))
                 End If
                 If line.StartsWith("<WindowHeight>") Then
-                    ScreenHeigth = CInt(line.Remove(0, 14))
+                    WindowHeight = CInt(line.Remove(0, 14))
                 End If
                 If line.StartsWith("<WindowWidth>") Then
-                    ScreenWidth = CInt(line.Remove(0, 13))
+                    WindowWidth = CInt(line.Remove(0, 13))
                 End If
                 If line.StartsWith("<WindowLocationX>") Then
-                    ScreenX = CInt(line.Remove(0, 17))
+                    WindowX = CInt(line.Remove(0, 17))
                 End If
                 If line.StartsWith("<WindowLocationY>") Then
-                    ScreenY = CInt(line.Remove(0, 17))
+                    WindowY = CInt(line.Remove(0, 17))
                 End If
                 If line.StartsWith("<DeafaultMoveType>") Then
                     DeafaultMoveType = CInt(line.Remove(0, 18))
@@ -96,24 +96,24 @@ Module Data
 
         ' Saved bounds are applied only when a height was read. Width outside 800 to working width
         ' resets to 800, and height outside 518 to working height resets to 518.
-        If ScreenHeigth <> 0 Then
-            If ScreenWidth > My.Computer.Screen.WorkingArea.Width Or ScreenWidth < 800 Then
-                ScreenWidth = 800
+        If WindowHeight <> 0 Then
+            If WindowWidth > My.Computer.Screen.WorkingArea.Width Or WindowWidth < 800 Then
+                WindowWidth = 800
             End If
-            If ScreenHeigth > My.Computer.Screen.WorkingArea.Height Or ScreenHeigth < 518 Then
-                ScreenHeigth = 518
+            If WindowHeight > My.Computer.Screen.WorkingArea.Height Or WindowHeight < 518 Then
+                WindowHeight = 518
             End If
             ' Only the top-left corner is checked, within -10 to the working area size. Outside
             ' that it moves to 50.
-            If ScreenX > My.Computer.Screen.WorkingArea.Width Or ScreenX < -10 Then
-                ScreenX = 50
+            If WindowX > My.Computer.Screen.WorkingArea.Width Or WindowX < -10 Then
+                WindowX = 50
             End If
-            If ScreenY > My.Computer.Screen.WorkingArea.Height Or ScreenY < -10 Then
-                ScreenY = 50
+            If WindowY > My.Computer.Screen.WorkingArea.Height Or WindowY < -10 Then
+                WindowY = 50
             End If
-            Main.Width = ScreenWidth
-            Main.Height = ScreenHeigth
-            Main.Location = New Point(ScreenX, ScreenY)
+            Main.Width = WindowWidth
+            Main.Height = WindowHeight
+            Main.Location = New Point(WindowX, WindowY)
         End If
 
         ' With no saved destination, the second fixed drive in enumeration order is used, e.g. D:\
@@ -137,7 +137,7 @@ Module Data
 
 
         Dim strlist As List(Of String) = New List(Of String)
-        Dim FolderFreeSpace As String
+        Dim Status As String
 
         If My.Computer.FileSystem.FileExists(DataPath & "\folders.ini") Then
             ' Each line must hold six semicolon fields: id;name;source;destination;status;checked.
@@ -154,14 +154,14 @@ Module Data
                 PanelList.FolderName.Add(strlist(1))
                 PanelList.FolderSourcePath.Add(strlist(2))
                 PanelList.FolderDestinationPath.Add(strlist(3))
-                FolderFreeSpace = PanelList.CheckFolderExsistance(strlist(2), strlist(3))
+                Status = PanelList.CheckFolderExsistance(strlist(2), strlist(3))
                 ' Pending means the check could not settle the state, so the status saved last
                 ' time is kept.
-                If FolderFreeSpace = "Pending" Then
+                If Status = "Pending" Then
                     PanelList.FolderStatus.Add(strlist(4))
-                    FolderFreeSpace = strlist(4)
+                    Status = strlist(4)
                 Else
-                    PanelList.FolderStatus.Add(FolderFreeSpace)
+                    PanelList.FolderStatus.Add(Status)
                 End If
 
                 ' checking if folder is eighter in source or in desination
@@ -169,7 +169,7 @@ Module Data
                 Dim BothPlaces As Boolean = False
                 ' For these states the folder is expected back at the source, so the copy to look
                 ' for is the renamed sibling, e.g. C:\Data\Games becomes C:\Data\Games_SymMover.
-                If FolderFreeSpace = "Moved to destination" Or FolderFreeSpace = "Moving back.." Or FolderFreeSpace = "Failed to move back!" Then
+                If Status = "Moved to destination" Or Status = "Moving back.." Or Status = "Failed to move back!" Then
                     FolderPath = strlist(2) & "_SymMover"
                 Else
                     ' In the other states the copy sits under the destination with the colon

@@ -143,11 +143,11 @@ Public Class Main
 
     Private Sub btnRemove_Click(sender As Object, e As EventArgs) Handles btnRemove.Click
         Dim Number As Integer = 0
-        Dim NumberID As Integer = 0
+        Dim FolderIndex As Integer = 0
         For i As Integer = 0 To PanelList.FolderChecked.Count - 1
             ' Only folders not yet moved can be removed; moved ones must be moved back first.
             ' Status strings are compared literally throughout this file, spelling included, so a
-            ' status text must match exactly wherever it is set. NumberID keeps the last match,
+            ' status text must match exactly wherever it is set. FolderIndex keeps the last match,
             ' which is used for the single-folder prompt.
             If PanelList.FolderChecked(i) = True And (PanelList.FolderStatus(i) = "Pending" Or
                                                        PanelList.FolderStatus(i) = "Failed to move!" Or
@@ -155,7 +155,7 @@ Public Class Main
                                                        PanelList.FolderStatus(i) = "Destination does not exsist!" Or
                                                        PanelList.FolderStatus(i) = "Destination same as Source!") Then
                 Number += 1
-                NumberID = i
+                FolderIndex = i
             End If
 
         Next
@@ -163,7 +163,7 @@ Public Class Main
         If Number > 0 Then
             Dim AcceptDialog As Boolean = False
             If Number = 1 Then
-                Dim result As DialogResult = MessageBox.Show("Do you wan to remove '" & PanelList.FolderName(NumberID) & "'?",
+                Dim result As DialogResult = MessageBox.Show("Do you wan to remove '" & PanelList.FolderName(FolderIndex) & "'?",
                                                              "Remove?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 If result = Windows.Forms.DialogResult.Yes Then
                     AcceptDialog = True
@@ -881,18 +881,18 @@ Public Class Main
     ''' deletes Destination, sets StopMoving and returns False.
     ''' </summary>
     Public Function CreateJunction(Source As String, Destination As String) As Boolean
-        Dim MOVECommand As String
+        Dim LinkCommand As String
         ' In a batch file "%" starts variable expansion, so each one is doubled to stay literal.
         ' Example: "C:\50%" is written as "C:\50%%".
         ' chcp 65001 has cmd read the rest of the file as UTF-8, the encoding it is written in, so
         ' no character of a path is lost.
-        MOVECommand = "chcp 65001 >nul" & vbCrLf & "MKLINK /J """ & Replace(Source, "%", "%%") & """ """ & Replace(Destination, "%", "%%") & """"
+        LinkCommand = "chcp 65001 >nul" & vbCrLf & "MKLINK /J """ & Replace(Source, "%", "%%") & """ """ & Replace(Destination, "%", "%%") & """"
 
         ' The file name is fixed, so two calls must never run at once. Only the one active worker
         ' calls this.
         Dim tmpFileName As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\mkMovertempfile.bat"
         If My.Computer.FileSystem.FileExists(tmpFileName) Then My.Computer.FileSystem.DeleteFile(tmpFileName)
-        My.Computer.FileSystem.WriteAllText(tmpFileName, MOVECommand, False, New System.Text.UTF8Encoding(False))
+        My.Computer.FileSystem.WriteAllText(tmpFileName, LinkCommand, False, New System.Text.UTF8Encoding(False))
         Dim script As New Process()
         script.StartInfo.FileName = tmpFileName
         script.StartInfo.WorkingDirectory = My.Computer.FileSystem.SpecialDirectories.Temp

@@ -232,14 +232,14 @@ Public Class Settings
         ' Lets the loading panel paint before the search blocks the UI thread.
         Application.DoEvents()
 
-        Dim destTmpFolders As New List(Of String)
+        Dim sourceTmpFolders As New List(Of String)
 
         For Each sourcepath In PanelList.FolderSourcePath
             ' The leftover source folder is the source path with its folder name suffixed, e.g.
             ' "C:\Games\Foo" gives "C:\Games\Foo_SymMover".
-            Dim destString As String = sourcepath & "_SymMover"
-            If My.Computer.FileSystem.DirectoryExists(destString) Then
-                destTmpFolders.Add(destString)
+            Dim tmpFolder As String = sourcepath & "_SymMover"
+            If My.Computer.FileSystem.DirectoryExists(tmpFolder) Then
+                sourceTmpFolders.Add(tmpFolder)
             End If
         Next
 
@@ -302,7 +302,7 @@ Public Class Settings
         twCleanUp.Nodes.Add("source", "Obsolete folders in Source")
         twCleanUp.Nodes.Add("destination", "Obsolete folders in Destination")
 
-        For Each tmpfoldersource In destTmpFolders
+        For Each tmpfoldersource In sourceTmpFolders
             twCleanUp.Nodes("source").Nodes.Add(tmpfoldersource & " (" & DirSize.SizeinMB(DirSize.SizeinLong(tmpfoldersource)) & ")")
         Next
         For Each foundFolder In foundFolders
