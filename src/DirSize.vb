@@ -1,6 +1,6 @@
 Module DirSize
-    Public NumberOfDrives As Integer
-    Public NumberOfDrivesInRow As Decimal
+    Public LastDriveIndex As Integer
+    Public LastDriveColumn As Decimal
     Public DrivesArray(,) As String = New String(1, 1) {}
     Public Function SizeinLong(ByVal Directory As String) As Long
 
@@ -92,9 +92,8 @@ Module DirSize
             End If
         Next
         DriveList.Sort()
-        ' Holds the last index, not the count. RefreshList loops from 0 to this, so no drives
-        ' gives -1 and draws nothing.
-        NumberOfDrives = DriveList.Count - 1
+        ' RefreshList loops from 0 to this, so no drives gives -1 and draws nothing.
+        LastDriveIndex = DriveList.Count - 1
         'Setup the  array to calculate needed space on drives. 
         Dim BilancDrivesArray(DriveList.Count - 1, 1) As String
         For I = 0 To DriveList.Count - 1
@@ -208,15 +207,15 @@ Module DirSize
         RefreshList()
     End Sub
     ''' <summary>
-    ''' Reads DrivesArray and NumberOfDrives as last filled by CalculateFreeSpace.
+    ''' Reads DrivesArray and LastDriveIndex as last filled by CalculateFreeSpace.
     ''' </summary>
     Public Sub RefreshList()
         'Number of drives in a row depends on the width of the drive list.
-        NumberOfDrivesInRow = Main.PanelDriveList.Width / 271
-        NumberOfDrivesInRow = Math.Floor(NumberOfDrivesInRow)
+        LastDriveColumn = Main.PanelDriveList.Width / 271
+        LastDriveColumn = Math.Floor(LastDriveColumn)
         ' Keeps the last column index. An 820 px list gives floor(3.03) = 3 columns, indexes 0 to
         ' 2.
-        NumberOfDrivesInRow = NumberOfDrivesInRow - 1
+        LastDriveColumn = LastDriveColumn - 1
 
         For Each DriveObj In Main.PanelDriveList.Controls
             ' Old panels are tagged first and disposed only after the new ones are added. New
@@ -235,27 +234,26 @@ Module DirSize
         Dim LoopCounter As Integer
         Dim DrivePositionThisColX As Integer = 0
         Dim DrivePositionThisRowY As Integer = 0
-        Dim DrivePositionColCounter As Integer = 0
-        ' Starts at -1 so the first drive lands at position 0. DrivePositionRowCounter is the
-        ' place within a row and DrivePositionColCounter the row number.
-        Dim DrivePositionRowCounter As Integer = -1
+        Dim DrivePositionRowCounter As Integer = 0
+        ' Starts at -1 so the first drive lands in column 0.
+        Dim DrivePositionColCounter As Integer = -1
 
         'create panel for each drive found.
 
-        For I = 0 To NumberOfDrives
-            If DrivePositionRowCounter < NumberOfDrivesInRow Then
-                DrivePositionRowCounter = DrivePositionRowCounter + 1
-            Else
-                DrivePositionRowCounter = 0
+        For I = 0 To LastDriveIndex
+            If DrivePositionColCounter < LastDriveColumn Then
                 DrivePositionColCounter = DrivePositionColCounter + 1
+            Else
+                DrivePositionColCounter = 0
+                DrivePositionRowCounter = DrivePositionRowCounter + 1
             End If
-            If DrivePositionRowCounter = 0 Then
+            If DrivePositionColCounter = 0 Then
                 DrivePositionThisColX = 10
             Else
-                DrivePositionThisColX = DrivePositionRowCounter * 268 + 10
+                DrivePositionThisColX = DrivePositionColCounter * 268 + 10
             End If
 
-            DrivePositionThisRowY = DrivePositionColCounter * 56
+            DrivePositionThisRowY = DrivePositionRowCounter * 56
             'Base panel
             PanelDrive = New Panel
             PanelDrive.Location = New Point(DrivePositionThisColX, DrivePositionThisRowY)

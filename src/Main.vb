@@ -224,7 +224,7 @@ Public Class Main
 
             ' Every row of DirSize.DrivesArray is tested, not only the drives used by the chosen
             ' folders. Any row whose column 4 is below 10 blocks the whole batch.
-            For a As Integer = 0 To DirSize.NumberOfDrives
+            For a As Integer = 0 To DirSize.LastDriveIndex
                 If DirSize.DrivesArray(a, 4) < 10 Then
                     cantmove.Add("There is not enough free space on " & DirSize.DrivesArray(a, 1) & " (" & DirSize.DrivesArray(a, 0) & ").")
                 End If
@@ -320,7 +320,7 @@ Public Class Main
 
             DirSize.CalculateFreeSpace()
 
-            For a As Integer = 0 To DirSize.NumberOfDrives
+            For a As Integer = 0 To DirSize.LastDriveIndex
                 If DirSize.DrivesArray(a, 4) < 10 Then
                     cantmove.Add("There is not enough free space on " & DirSize.DrivesArray(a, 1) & " (" & DirSize.DrivesArray(a, 0) & ").")
                 End If
@@ -1098,10 +1098,10 @@ Public Class Main
             ' 271, floored, minus 1. Example: width 1186 gives 4.37, then 4, then 3. The list is
             ' rebuilt only when that count changes.
             If NumberOfResizes > 3 Then
-                Dim NumberOfDrives As Decimal = PanelDriveList.Width / 271
-                NumberOfDrives = Math.Floor(NumberOfDrives)
-                NumberOfDrives = NumberOfDrives - 1
-                If NumberOfDrives <> DirSize.NumberOfDrivesInRow Then
+                Dim LastColumn As Decimal = PanelDriveList.Width / 271
+                LastColumn = Math.Floor(LastColumn)
+                LastColumn = LastColumn - 1
+                If LastColumn <> DirSize.LastDriveColumn Then
                     DirSize.RefreshList()
                 End If
 
