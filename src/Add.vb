@@ -62,7 +62,7 @@ Public Class Add
     End Sub
 
     Private Sub FolderTree_KeyPress(sender As Object, e As KeyPressEventArgs) Handles FolderTree.KeyPress
-        If e.KeyChar = Chr(13) AndAlso FolderTree.SelectedNode IsNot Nothing Then
+        If e.KeyChar = vbCr AndAlso FolderTree.SelectedNode IsNot Nothing Then
             Me.Hide()
             Application.DoEvents()
             PanelList.AddFolder(CStr(FolderTree.SelectedNode.Tag), "", CStr(cbDestination.SelectedItem))
@@ -70,7 +70,7 @@ Public Class Add
         End If
     End Sub
     Private Sub ProgramsTree_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ProgramsTree.KeyPress
-        If e.KeyChar = Chr(13) AndAlso ProgramsTree.SelectedNode IsNot Nothing Then
+        If e.KeyChar = vbCr AndAlso ProgramsTree.SelectedNode IsNot Nothing Then
             Me.Hide()
             Application.DoEvents()
             PanelList.AddFolder(CStr(ProgramsTree.SelectedNode.Tag), ProgramsTree.SelectedNode.Text, CStr(cbDestination.SelectedItem))
@@ -78,7 +78,7 @@ Public Class Add
         End If
     End Sub
     Private Sub ProgramsTreeSearch_KeyPress(sender As Object, e As KeyPressEventArgs) Handles ProgramsTreeSearch.KeyPress
-        If e.KeyChar = Chr(13) AndAlso ProgramsTreeSearch.SelectedNode IsNot Nothing Then
+        If e.KeyChar = vbCr AndAlso ProgramsTreeSearch.SelectedNode IsNot Nothing Then
             Me.Hide()
             Application.DoEvents()
             PanelList.AddFolder(CStr(ProgramsTreeSearch.SelectedNode.Tag), ProgramsTreeSearch.SelectedNode.Text, CStr(cbDestination.SelectedItem))

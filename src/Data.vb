@@ -145,7 +145,7 @@ Module Data
             ' which are read back here.
             For Each str As String In System.IO.File.ReadAllLines(DataPath & "\folders.ini")
                 strlist.Clear()
-                strlist.AddRange(str.Split(CChar(";")).Select(AddressOf Unescaped))
+                strlist.AddRange(str.Split(";"c).Select(AddressOf Unescaped))
                 Dim FolderSizeL As Long = DirSize.SizeinLong(strlist(2))
                 ' Each line appends one entry to every PanelList list in the same order.
                 ' SaveToDataFiles reads them back by one shared index, so the lists must stay the
@@ -202,7 +202,7 @@ Module Data
         If My.Computer.FileSystem.FileExists(DataPath & "\progs.ini") Then
             For Each str As String In System.IO.File.ReadAllLines(DataPath & "\progs.ini")
                 strlist.Clear()
-                strlist.AddRange(str.Split(CChar(";")).Select(AddressOf Unescaped))
+                strlist.AddRange(str.Split(";"c).Select(AddressOf Unescaped))
                 ' A program whose icon file is missing is left out of the lists. Save writes only
                 ' the lists, so that entry is gone from progs.ini after the next save.
                 If My.Computer.FileSystem.FileExists(DataPath & "\icons\icoProg" & strlist(0) & ".png") Then

@@ -3,17 +3,8 @@ Module DirSize
     Public LastDriveColumn As Decimal
     Public DrivesArray(,) As String = New String(1, 1) {}
     Public Function SizeinLong(ByVal Directory As String) As Long
-
-        Dim di As New IO.DirectoryInfo(Directory)
-        Dim diSize As Long
-        Dim diSizeLong As Long
-
-        diSize = DirectorySize(di, True)
         ' 1,048,576 bytes = 1 mb
-        diSizeLong = diSize / 1048576
-
-        Return diSizeLong
-
+        Return DirectorySize(New IO.DirectoryInfo(Directory), True) / 1048576
     End Function
     Public Function SizeinMB(ByVal LongSize As Long) As String
         Dim ByteSizeDec As Decimal

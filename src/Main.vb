@@ -330,7 +330,7 @@ Public Class Main
             For Each i As Integer In NoToMove
                 SourcePath = PanelList.FolderSourcePath(i)
                 ' Same path that bgwMove_DoWork builds. Here it must already exist.
-                DestinationPath = PanelList.FolderDestinationPath(i).ToString & "\" & SourcePath.Replace(":", "")
+                DestinationPath = PanelList.FolderDestinationPath(i) & "\" & SourcePath.Replace(":", "")
 
                 If My.Computer.FileSystem.DirectoryExists(DestinationPath) = False Then
                     cantmove.Add("The destination directory for " & PanelList.FolderName(i) & " does not exsist.")
@@ -424,7 +424,7 @@ Public Class Main
 
                 Dim FailedToMove As Boolean = False
                 SourcePath = PanelList.FolderSourcePath(i)
-                DestinationPath = PanelList.FolderDestinationPath(i).ToString & "\" & SourcePath.Replace(":", "")
+                DestinationPath = PanelList.FolderDestinationPath(i) & "\" & SourcePath.Replace(":", "")
                 CurrentNumber += 1
                 StatusPrefix = CurrentNumber & " of " & NoToMove.Count & ": "
                 LogList.Add(My.Computer.Clock.LocalTime & "     " & StatusPrefix & "Moving '" & DestinationPath & "' back to '" & SourcePath & "'...")
@@ -605,7 +605,7 @@ Public Class Main
                 ' "C:\Games\Foo" with destination root "D:\Store" gives "D:\Store\C\Games\Foo".
                 ' PreBackCheck and bgwBack_DoWork build the same path and must stay in step with
                 ' this one.
-                DestinationPath = PanelList.FolderDestinationPath(i).ToString & "\" & SourcePath.Replace(":", "")
+                DestinationPath = PanelList.FolderDestinationPath(i) & "\" & SourcePath.Replace(":", "")
                 CurrentNumber += 1
                 StatusPrefix = CurrentNumber & " of " & NoToMove.Count & ": "
                 LogList.Add(My.Computer.Clock.LocalTime & "     " & StatusPrefix & "Moving '" & SourcePath & "' to '" & DestinationPath & "'...")

@@ -259,7 +259,7 @@ Public Class Settings
                             ' A folder still in use sits at destination path, "\" and the source
                             ' path without its colon, e.g. "D:\SymMover" and "C:\Games\Foo" give
                             ' "D:\SymMover\C\Games\Foo", written the way getAllFolders writes paths.
-                            ignoredSubFolders.Add(IO.Path.GetFullPath((PanelList.FolderDestinationPath(i).ToString & "\" & PanelList.FolderSourcePath(i).ToString.Replace(":", "")).Replace("\", IO.Path.DirectorySeparatorChar)))
+                            ignoredSubFolders.Add(IO.Path.GetFullPath((PanelList.FolderDestinationPath(i) & "\" & PanelList.FolderSourcePath(i).Replace(":", "")).Replace("\", IO.Path.DirectorySeparatorChar)))
                         End If
                     End If
 

@@ -11,7 +11,6 @@ Module SoftwareUpdate
         Try
             LatestBuild = webClient.DownloadString("http://updates.example/symmover/latestbuild.txt")
         Catch
-        Finally
         End Try
 
         Return LatestBuild
@@ -44,8 +43,8 @@ Module SoftwareUpdate
     Public Sub DownloadLatestVersion()
         UpdateDownloaded = False
 
-        If My.Computer.FileSystem.FileExists(TempPath & "\" & "Update" & LatestBuild & ".zip") Then
-            My.Computer.FileSystem.DeleteFile(TempPath & "\" & "Update" & LatestBuild & ".zip")
+        If My.Computer.FileSystem.FileExists(TempPath & "\Update" & LatestBuild & ".zip") Then
+            My.Computer.FileSystem.DeleteFile(TempPath & "\Update" & LatestBuild & ".zip")
         End If
 
         If My.Computer.FileSystem.DirectoryExists(TempPath) = False Then
@@ -55,7 +54,7 @@ Module SoftwareUpdate
         Dim triesVer = 0
         Do While triesVer < 4
             Try
-                webClient.DownloadFile(New Uri("http://updates.example/symmover/Update" & LatestBuild & ".zip"), TempPath & "\" & "Update" & LatestBuild & ".zip")
+                webClient.DownloadFile(New Uri("http://updates.example/symmover/Update" & LatestBuild & ".zip"), TempPath & "\Update" & LatestBuild & ".zip")
                 triesVer = 10
 
             Catch ex As Exception
@@ -70,7 +69,7 @@ Module SoftwareUpdate
             Exit Sub
         End If
 
-        Using finalZip As ZipFile = ZipFile.Read(TempPath & "\" & "Update" & LatestBuild & ".zip")
+        Using finalZip As ZipFile = ZipFile.Read(TempPath & "\Update" & LatestBuild & ".zip")
             Dim e As ZipEntry
 
             For Each e In finalZip
